@@ -456,6 +456,7 @@ Trasmetti:
 
         stringa = ""
         RxLen = 0
+        RxEnd = 0
         LenByte = MyCommand.Length / 2
 
         ReDim RxByte(0)
@@ -528,8 +529,8 @@ Trasmetti:
             Next
         Catch
             ' An index error while copying the reply rebuilds and resends the whole frame from
-            ' Trasmetti. A timeout leaves RxEnd at 0, so the loop does not run and the empty
-            ' string is returned.
+            ' Trasmetti. A timeout before the reply's length byte leaves RxEnd at 0 (it is reset
+            ' for each frame sent), so the loop does not run and the empty string is returned.
             GoTo Trasmetti
         End Try
 

@@ -24,6 +24,18 @@ Public Class StartTests
             Dim form As New Form1() With {.FILE_CONFIG = Environment.CurrentDirectory & "\Config.ini", .Porta = 12}
             Assert.True(Chiama(form, "ApriLaPorta", 12S))
             Assert.False(Chiama(form, "Init", False))
+            ' A reply that stops after its length byte (the line echoes what the tick writes), then
+            ' silence: the frame is sent once more and, with no reply to it, nothing is returned.
+            Dim ticks As Integer
+            Using clock As New Windows.Forms.Timer() With {.Interval = 100, .Enabled = True}
+                AddHandler clock.Tick,
+                    Sub()
+                        ticks += 1
+                        If ticks = 1 Then form.SerialPort1.Write(New Byte() {1, 3}, 0, 2)
+                        If ticks = 30 Then form.SerialPort1.Close()
+                    End Sub
+                Assert.Equal("", Chiama(form, "SendHeader", "03", "F5", "", 500S))
+            End Using
         End Using
     End Sub
 
