@@ -120,8 +120,11 @@ Public Class Form1
 
     End Sub
 
+    Private Const MsPerDay As UInteger = 86400000
+
     Private Function Timer() As UInteger
-        ' Milliseconds since midnight, 0 to 86,399,999: 10:00:01.250 gives 36,001,250.
+        ' Milliseconds since midnight, 0 to 86,399,999: 10:00:01.250 gives 36,001,250. Waits
+        ' take the time gone modulo MsPerDay, so one that spans midnight still ends.
         Return Now.Millisecond + (Now.Second * 1000) + (Now.Minute * 60000) + (Now.Hour * 60 * 60000)
     End Function
 
@@ -135,7 +138,7 @@ Public Class Form1
             ' including the waits inside SendHeader.
             System.Windows.Forms.Application.DoEvents()
 
-            If (Timer() > (ms_of_day + t_out)) Then Exit Do
+            If ((Timer() + MsPerDay - ms_of_day) Mod MsPerDay > t_out) Then Exit Do
         Loop
     End Sub
 
@@ -505,7 +508,7 @@ Trasmetti:
             End If
 
             ' On timeout the hex string is emptied, which callers such as Init treat as no reply.
-            If (timex + MyRxTimeOut) < (Timer()) Then
+            If (Timer() + MsPerDay - timex) Mod MsPerDay > MyRxTimeOut Then
                 stringa = ""
                 ReDim RxData(0)
                 Exit While
@@ -921,7 +924,7 @@ CMD1:
             End If
 
 
-            If (timex + MyRxTimeOut) < (Timer()) Then
+            If (Timer() + MsPerDay - timex) Mod MsPerDay > MyRxTimeOut Then
                 stringa = ""
                 ReDim RxData(0)
                 Exit While
