@@ -1029,7 +1029,7 @@ CMD1:
     End Sub
 
     Private Sub ChiudiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ChiudiToolStripMenuItem.Click
-        End
+        Me.Close()
     End Sub
 
     Private Sub PortaSerialeToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PortaSerialeToolStripMenuItem.Click
