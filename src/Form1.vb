@@ -730,6 +730,7 @@ CMD1:
             Mdapagare.Text = ""
             Mpagate.Text = ""
             Mrimaste.Text = ""
+            ValorePagatoPrecedente = 0
             HopperFermo = False
             Timer133.Enabled = True      ' Attiva il Refresh automatico gestito dal timer
         Else
@@ -816,8 +817,8 @@ CMD1:
                 MonetaCounter = MonetaCounter
             End If
 
-            ' ValorePagatoPrecedente is set to 0 only in Form1_Load; AzzeraContatori does not
-            ' touch it.
+            ' ValorePagatoPrecedente is set to 0 in Form1_Load and when a dispense is accepted,
+            ' since the hopper's paid count starts again then.
             ValorePagatoPrecedente = Mpagate.Text
 
             mpagatebis.Text = "" & _
