@@ -25,7 +25,8 @@ Public Class StartTests
             Assert.True(Chiama(form, "ApriLaPorta", 12S))
             Assert.False(Chiama(form, "Init", False))
             ' A reply that stops after its length byte (the line echoes what the tick writes), then
-            ' silence: the frame is sent once more and, with no reply to it, nothing is returned.
+            ' silence: the frame is sent once more and, with no reply to it, nothing is returned. A
+            ' frame still being resent after three seconds finds the port closed.
             Dim ticks As Integer
             Using clock As New Windows.Forms.Timer() With {.Interval = 100, .Enabled = True}
                 AddHandler clock.Tick,
