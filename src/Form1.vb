@@ -1078,7 +1078,7 @@ CMD1:
     End Function
 
 
-    Private Sub ToolStripStatusLabel1_Click(sender As Object, e As EventArgs) Handles ToolStripStatusLabelCom.Click
+    Private Sub ToolStripStatusLabelCom_Click(sender As Object, e As EventArgs) Handles ToolStripStatusLabelCom.Click
 
     End Sub
 
@@ -1098,7 +1098,7 @@ CMD1:
         MostraValoreInEuro()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ButtonStop.Click
+    Private Sub ButtonStop_Click(sender As Object, e As EventArgs) Handles ButtonStop.Click
         Call Ferma()
     End Sub
 
