@@ -177,8 +177,7 @@ Public Class Form1
 
 
         flagEvolution = False
-        Dim txAddr As String = "03"
-        txAddr = SlaveAddress
+        Dim txAddr As String = SlaveAddress
 
         productCode = ""
         equipDesc = ""
@@ -412,7 +411,7 @@ Public Class Form1
         Dim SendBuff() As Byte
         Dim MyVal As Byte
         Dim MyLen As Short
-        Dim Ind, IndDest, Indtot As Short
+        Dim Ind, IndDest As Short
         Dim timex As UInteger
         Dim RxLen As Short
         Dim MyByte As String
@@ -439,8 +438,6 @@ Trasmetti:
         TxTerminal.Text = MyCommand
 
         RxAscii.Text = ""
-
-        SendBuff = System.Text.Encoding.Unicode.GetBytes(MyCommand)
 
         MyLen = MyCommand.Length
         SendBuff = New Byte((0)) {}
@@ -813,8 +810,6 @@ CMD1:
             ElseIf MonetaCounter = "200" Then
                 MonetaPagataCounter.Image = DueEuro.Image
                 DueEuroNum.Text = CInt(DueEuroNum.Text) + 1
-            Else
-                MonetaCounter = MonetaCounter
             End If
 
             ' ValorePagatoPrecedente is set to 0 in Form1_Load and when a dispense is accepted,
@@ -1034,23 +1029,18 @@ CMD1:
     End Sub
 
     Private Sub PortaSerialeToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PortaSerialeToolStripMenuItem.Click
-        Dim MyDialogResult As DialogResult
-
         On Error Resume Next
-        MyDialogResult = FormCom.ApriForm(Porta)
+        FormCom.ApriForm(Porta)
 
-        If ApriLaPorta(Porta) Then
-        End If
+        ApriLaPorta(Porta)
 
     End Sub
 
     Public Function Load_Config() As Boolean
         Try
             Dim myIniFile As cIniFiles
-            Dim myPath As String
             '-------------------------
             myIniFile = New cIniFiles(FILE_CONFIG)
-            myPath = myIniFile.FileName
 
             Porta = myIniFile.GetInteger("Seriale", "com", 1)
 
@@ -1064,10 +1054,8 @@ CMD1:
     Public Function Save_Config() As Boolean
         Try
             Dim myIniFile As cIniFiles
-            Dim myPath As String
             '-------------------------
             myIniFile = New cIniFiles(FILE_CONFIG)
-            myPath = myIniFile.FileName
 
             myIniFile.WriteInteger("Seriale", "com", CInt(Porta))
 
