@@ -368,7 +368,7 @@ Public Class Form1
         MyResult = ""
 
         For I = (Hex.Length - 2) To 0 Step -2
-            MyResult = MyResult & CStr(Mid$(Hex, I + 1, 2))
+            MyResult = MyResult & Mid$(Hex, I + 1, 2)
         Next I
         Return MyResult
 
@@ -440,7 +440,7 @@ Trasmetti:
         RxAscii.Text = ""
 
         MyLen = MyCommand.Length
-        SendBuff = New Byte((0)) {}
+        SendBuff = New Byte(0) {}
         IndDest = 0
         For Ind = 1 To MyLen Step 2
             MyVal = CByte("&H" & Mid$(MyCommand, Ind, 2))
@@ -1057,7 +1057,7 @@ CMD1:
             '-------------------------
             myIniFile = New cIniFiles(FILE_CONFIG)
 
-            myIniFile.WriteInteger("Seriale", "com", CInt(Porta))
+            myIniFile.WriteInteger("Seriale", "com", Porta)
 
             Return True
         Catch MyErr As Exception
