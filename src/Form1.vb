@@ -631,13 +631,13 @@ Trasmetti:
     Private Function HEXtoCCT(ByVal Master As String, _
     ByVal Slave As String, ByVal Header As String, _
     Optional ByVal Data As String = "")
-        Dim Ris, CheckSum As String
+        Dim Ris, DataLen As String
         Dim I As Short, AddCharStr As Short
         Dim STR1 As String
 
-        CheckSum = "00" & Hex(Len(Data) / 2)
-        CheckSum = Mid$(CheckSum, Len(CheckSum) - 1)
-        Ris = Slave & CheckSum & Master & Header & Data
+        DataLen = "00" & Hex(Len(Data) / 2)
+        DataLen = Mid$(DataLen, Len(DataLen) - 1)
+        Ris = Slave & DataLen & Master & Header & Data
         '---- Calcolo check sum.
         AddCharStr = 0
         For I = 1 To Len(Ris) Step 2
